@@ -58,7 +58,7 @@ Public Class Form1
         If (ListBox1.Items.Count > 0) Then
             ListBox1.SelectedIndex = 0
             Try
-                CurrentFile = thepathsource & "\" & ListBox1.Text
+                CurrentFile = Path.Combine(thepathsource, ListBox1.Text)
                 img = Image.FromFile(CurrentFile, True)
                 picContainer.Image = img
             Catch ex As Exception
@@ -274,7 +274,7 @@ errorhandler:
         Try
             ' If the load fails, the message is shown and the preview keeps its previous
             ' image.
-            CurrentFile = thepathsource & "\" & ListBox1.Text
+            CurrentFile = Path.Combine(thepathsource, ListBox1.Text)
             img = Image.FromFile(CurrentFile, True)
             picContainer.Image = img
         Catch ex As Exception
@@ -350,7 +350,7 @@ errorhandler:
         Dim WatermarkDirectoty As String
         ' The output folder sits inside the source folder. GetFiles lists only the top folder,
         ' so reopening the source never picks up marked copies.
-        WatermarkDirectoty = thepathsource & "\myButterfly-watermarked-images"
+        WatermarkDirectoty = Path.Combine(thepathsource, "myButterfly-watermarked-images")
 
         ' These controls are disabled so the text, position, font or list cannot change
         ' mid-batch while DoEvents runs.
@@ -375,7 +375,7 @@ errorhandler:
             ' keeps it to a single stamp.
             ListBox1.SelectedIndex = i
             Try
-                CurrentFile = thepathsource & "\" & ListBox1.Text
+                CurrentFile = Path.Combine(thepathsource, ListBox1.Text)
                 img = Image.FromFile(CurrentFile, True)
                 picContainer.Image = img
                 ' A failure inside this call is counted in errorfiles and raises no exception
@@ -383,7 +383,7 @@ errorhandler:
                 Call RESULTSREBABA()
                 ' The output keeps the source file name inside the output folder. A second run
                 ' overwrites earlier results.
-                picContainer.Image.Save(WatermarkDirectoty & "\" & ListBox1.Text)
+                picContainer.Image.Save(Path.Combine(WatermarkDirectoty, ListBox1.Text))
                 ' These DoEvents calls let the form repaint during the loop. That is why the
                 ' controls are disabled first.
                 Application.DoEvents()
@@ -465,7 +465,7 @@ errorhandler:
         If (ListBox1.Items.Count > 0) Then
             ListBox1.SelectedIndex = 0
             Try
-                CurrentFile = thepathsource & "\" & ListBox1.Text
+                CurrentFile = Path.Combine(thepathsource, ListBox1.Text)
                 img = Image.FromFile(CurrentFile, True)
                 picContainer.Image = img
             Catch ex As Exception

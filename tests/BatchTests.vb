@@ -1,0 +1,44 @@
+Imports System.IO
+Imports Xunit
+
+Public Class BatchTests
+    <Fact>
+    Public Sub StartWatermarkingSavesAStampedCopyOfEachPicture()
+        Dim folder = PictureFolder("a.png", "b.jpg")
+        Dim output = Path.Combine(folder, "myButterfly-watermarked-images")
+        Using form = Browsed(folder)
+            Dim said = Answer(AddressOf form.Button2.PerformClick, Answered(DialogResult.OK))
+            Assert.EndsWith(": DONE! All Images saved in Directory: " & output, Assert.Single(said))
+            Assert.Equal("Processing 2 of 2 Items.", form.ToolStripStatusLabel1.Text)
+        End Using
+        For Each name In {"a.png", "b.jpg"}
+            Using copy = Image.FromFile(Path.Combine(output, name))
+                Assert.False(Stamp(copy).Box.IsEmpty)
+            End Using
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub AnIndexedColourPictureIsSkippedAndTheOthersStamped()
+        Dim folder = PictureFolder("a.png")
+        Using indexed As New Bitmap(800, 300, Imaging.PixelFormat.Format8bppIndexed)
+            indexed.Save(Path.Combine(folder, "indexed.png"), Imaging.ImageFormat.Png)
+        End Using
+        Using form = Browsed(folder)
+            Dim said = Answer(AddressOf form.Button2.PerformClick, Answered(DialogResult.OK))
+            Assert.Contains(": Skipped ", Assert.Single(said))
+        End Using
+        Using copy = Image.FromFile(Path.Combine(folder, "myButterfly-watermarked-images", "a.png"))
+            Assert.False(Stamp(copy).Box.IsEmpty)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WithNoFolderStartWatermarkingDoesNothing()
+        Using form As New Form1()
+            form.Show()
+            Assert.Empty(Answer(AddressOf form.Button2.PerformClick))
+            Assert.Equal("0 of 0", form.ToolStripStatusLabel1.Text)
+        End Using
+    End Sub
+End Class
