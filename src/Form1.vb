@@ -215,17 +215,17 @@ Public Class Form1
             myGraphics.DrawString(mystring, myFont, myBrush, New Point(ileft, iright))
         End If
         If (RadioButton4.Checked = True) Then 'Middle Left
-            ' The text's top edge sits half a text height below the centre. For example, a 600
-            ' px image with 20 px text gives y = 310.
-            iright = Convert.ToInt32((picContainer.Image.Height + myStringSize.Height) / 2)
+            ' The text is centred vertically. For example, a 600 px image with 20 px text gives
+            ' y = 290.
+            iright = Convert.ToInt32((picContainer.Image.Height - myStringSize.Height) / 2)
             myGraphics.DrawString(mystring, myFont, myBrush, New Point(ileft, iright))
         End If
         If (RadioButton5.Checked = True) Then 'Middle Middle
-            iright = Convert.ToInt32((picContainer.Image.Height + myStringSize.Height) / 2)
+            iright = Convert.ToInt32((picContainer.Image.Height - myStringSize.Height) / 2)
             myGraphics.DrawString(mystring, myFont, myBrush, New Point(ileft, iright))
         End If
         If (RadioButton6.Checked = True) Then 'Middle Right
-            iright = Convert.ToInt32((picContainer.Image.Height + myStringSize.Height) / 2)
+            iright = Convert.ToInt32((picContainer.Image.Height - myStringSize.Height) / 2)
             myGraphics.DrawString(mystring, myFont, myBrush, New Point(ileft, iright))
         End If
         If (RadioButton7.Checked = True) Then 'Bottom Left
@@ -288,16 +288,16 @@ errorhandler:
 
         FontDialog1.ShowColor = True
 
-        ' The dialog is seeded from the textbox font, which never changes. It therefore always
-        ' opens at Arial 12 bold, even after another font is picked.
-        FontDialog1.Font = txtWaterMark.Font
-        FontDialog1.Color = txtWaterMark.ForeColor
+        ' The dialog is seeded from the stamp's own font and colour, so it opens with the last
+        ' choice.
+        FontDialog1.Font = myFont
+        FontDialog1.Color = myWatermarkColor
 
         If (FontDialog1.ShowDialog() <> Windows.Forms.DialogResult.Cancel) Then
             myFont = FontDialog1.Font
             myWatermarkColor = FontDialog1.Color
             Button3.Text = myFont.Name.ToString() & ", " & myFont.Size.ToString() & ", " & myWatermarkColor.ToString()
-            ' The chosen colour is mirrored to the textbox so the next dialog opens with it.
+            ' The chosen colour is mirrored to the textbox.
             txtWaterMark.ForeColor = FontDialog1.Color
             RESULTSREBABA()
         End If
@@ -372,8 +372,11 @@ errorhandler:
         While (i < ListBox1.Items.Count)
             ' Setting SelectedIndex raises ListBox1_SelectedIndexChanged, which already loads
             ' and stamps this file. The steps below do it once more, and the fresh reload
-            ' keeps it to a single stamp.
+            ' keeps it to a single stamp. errorfiles is put back after the selection, so a
+            ' failing file is counted once, by the steps below.
+            Dim errorfilesBefore As Double = errorfiles
             ListBox1.SelectedIndex = i
+            errorfiles = errorfilesBefore
             Try
                 CurrentFile = Path.Combine(thepathsource, ListBox1.Text)
                 img = Image.FromFile(CurrentFile, True)
@@ -391,10 +394,10 @@ errorhandler:
                 MsgBox("Error in File: " & ListBox1.Text)
             End Try
 
-            ' The value is set before the increment, so the bar ends at Count - 1 while the
-            ' label shows Count.
-            ProgressBar1.Value = i
+            ' The value is set after the increment, so the bar is full when the label shows
+            ' Count.
             i = i + 1
+            ProgressBar1.Value = i
             ToolStripStatusLabel1.Text = "Processing " & CStr(i) & " of " & CStr(ListBox1.Items.Count) & " Items."
             Application.DoEvents()
         End While

@@ -10,6 +10,7 @@ Public Class BatchTests
             Dim said = Answer(AddressOf form.Button2.PerformClick, Answered(DialogResult.OK))
             Assert.EndsWith(": DONE! All Images saved in Directory: " & output, Assert.Single(said))
             Assert.Equal("Processing 2 of 2 Items.", form.ToolStripStatusLabel1.Text)
+            Assert.Equal(form.ProgressBar1.Maximum, form.ProgressBar1.Value)
         End Using
         For Each name In {"a.png", "b.jpg"}
             Using copy = Image.FromFile(Path.Combine(output, name))
@@ -25,8 +26,10 @@ Public Class BatchTests
             indexed.Save(Path.Combine(folder, "indexed.png"), Imaging.ImageFormat.Png)
         End Using
         Using form = Browsed(folder)
+            ' A user picks the other picture first, so the batch's selection reaches the bad one.
+            form.ListBox1.SelectedIndex = 1 - form.ListBox1.Items.IndexOf("indexed.png")
             Dim said = Answer(AddressOf form.Button2.PerformClick, Answered(DialogResult.OK))
-            Assert.Contains(": Skipped ", Assert.Single(said))
+            Assert.Contains(": Skipped 1 Error Files!", Assert.Single(said))
         End Using
         Using copy = Image.FromFile(Path.Combine(folder, "myButterfly-watermarked-images", "a.png"))
             Assert.False(Stamp(copy).Box.IsEmpty)

@@ -13,6 +13,8 @@ Public Class StampTests
                 Dim box = Stamp(form.picContainer.Image).Box
                 Assert.Equal(i Mod 3, (box.Left + box.Width \ 2) * 3 \ 800)
                 Assert.Equal(i \ 3, (box.Top + box.Height \ 2) * 3 \ 300)
+                ' The middle row is centred vertically.
+                If i \ 3 = 1 Then Assert.InRange(box.Top + box.Height \ 2, 146, 154)
             Next
         End Using
     End Sub
@@ -31,16 +33,21 @@ Public Class StampTests
             Dim shorter = Stamp(form.picContainer.Image).Box
             Assert.True(shorter.Width < strong.Box.Width)
 
-            Answer(AddressOf form.Button3.PerformClick,
-                   Sub(dialog)
-                       form.FontDialog1.Font = New Font(form.FontDialog1.Font.FontFamily, 24)
-                       form.FontDialog1.Color = Color.Blue
-                       dialog.DialogResult = DialogResult.OK
-                   End Sub)
+            Answer(AddressOf form.Button3.PerformClick, PickFont(form, 24, Color.Blue))
             Assert.EndsWith(", 24, Color [Blue]", form.Button3.Text)
             Dim bigger = Stamp(form.picContainer.Image)
             Assert.True(bigger.Box.Height > shorter.Height)
             Assert.True(bigger.Darkest.B > bigger.Darkest.R)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheFontDialogOpensWithTheStampsFontAndColour()
+        Using form = Browsed(PictureFolder("a.png"))
+            Dim opened As New List(Of String)
+            Answer(AddressOf form.Button3.PerformClick, PickFont(form, 24, Color.Blue, opened))
+            Answer(AddressOf form.Button3.PerformClick, PickFont(form, 30, Color.Green, opened))
+            Assert.Equal({"12, Color [Red]", "24, Color [Blue]"}, opened)
         End Using
     End Sub
 
@@ -58,6 +65,19 @@ Public Class StampTests
             Assert.True(Stamp(form.picContainer.Image).Box.IsEmpty)
         End Using
     End Sub
+
+    ''' <summary>
+    ''' Answers the font dialog with size and colour, as a user picks them, after noting in
+    ''' opened the size and colour it opened with.
+    ''' </summary>
+    Private Function PickFont(form As Form1, size As Single, colour As Color, Optional opened As List(Of String) = Nothing) As Action(Of Form)
+        Return Sub(dialog)
+                   opened?.Add(form.FontDialog1.Font.Size & ", " & form.FontDialog1.Color.ToString())
+                   form.FontDialog1.Font = New Font(form.FontDialog1.Font.FontFamily, size)
+                   form.FontDialog1.Color = colour
+                   dialog.DialogResult = DialogResult.OK
+               End Sub
+    End Function
 
     Private Sub PressEnter(box As TextBox)
         GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).
