@@ -60,6 +60,7 @@ Public Class Form1
             Try
                 CurrentFile = Path.Combine(thepathsource, ListBox1.Text)
                 img = Image.FromFile(CurrentFile, True)
+                picContainer.Image.Dispose()
                 picContainer.Image = img
             Catch ex As Exception
                 MessageBox.Show(ex.Message, "File Open Error")
@@ -116,6 +117,7 @@ Public Class Form1
         Else
             Dim objBitmap As Bitmap
             objBitmap = System.Drawing.Bitmap.FromFile(CurrentFile)
+            picContainer.Image.Dispose()
             picContainer.Image = objBitmap
 
         End If
@@ -241,6 +243,8 @@ Public Class Form1
             iright = Convert.ToInt32((picContainer.Image.Height - myStringSize.Height))
             myGraphics.DrawString(mystring, myFont, myBrush, New Point(ileft, iright))
         End If
+        myBrush.Dispose()
+        myGraphics.Dispose()
         Return (0)
 errorhandler:
         errorfiles = errorfiles + 1
@@ -276,6 +280,7 @@ errorhandler:
             ' image.
             CurrentFile = Path.Combine(thepathsource, ListBox1.Text)
             img = Image.FromFile(CurrentFile, True)
+            picContainer.Image.Dispose()
             picContainer.Image = img
         Catch ex As Exception
             MessageBox.Show(ex.Message, "File Open Error")
@@ -352,14 +357,6 @@ errorhandler:
         ' so reopening the source never picks up marked copies.
         WatermarkDirectoty = Path.Combine(thepathsource, "myButterfly-watermarked-images")
 
-        ' These controls are disabled so the text, position, font or list cannot change
-        ' mid-batch while DoEvents runs.
-        GroupBox2.Enabled = False
-        GroupBox3.Enabled = False
-        ListBox1.Enabled = False
-        Button3.Enabled = False
-        Button2.Enabled = False
-
         Try
             ' CreateDirectory succeeds when the folder already exists, so a repeat run reuses
             ' it.
@@ -368,6 +365,14 @@ errorhandler:
             MsgBox("Error creating Directoty: " & WatermarkDirectoty)
             Exit Sub
         End Try
+
+        ' These controls are disabled so the text, position, font or list cannot change
+        ' mid-batch while DoEvents runs.
+        GroupBox2.Enabled = False
+        GroupBox3.Enabled = False
+        ListBox1.Enabled = False
+        Button3.Enabled = False
+        Button2.Enabled = False
 
         While (i < ListBox1.Items.Count)
             ' Setting SelectedIndex raises ListBox1_SelectedIndexChanged, which already loads
@@ -380,18 +385,21 @@ errorhandler:
             Try
                 CurrentFile = Path.Combine(thepathsource, ListBox1.Text)
                 img = Image.FromFile(CurrentFile, True)
+                picContainer.Image.Dispose()
                 picContainer.Image = img
                 ' A failure inside this call is counted in errorfiles and raises no exception
-                ' here. Only load or save failures reach the Catch.
+                ' here, so the unmarked picture is not saved. Only load or save failures reach
+                ' the Catch.
                 Call RESULTSREBABA()
                 ' The output keeps the source file name inside the output folder. A second run
                 ' overwrites earlier results.
-                picContainer.Image.Save(Path.Combine(WatermarkDirectoty, ListBox1.Text))
+                If errorfiles = errorfilesBefore Then picContainer.Image.Save(Path.Combine(WatermarkDirectoty, ListBox1.Text))
                 ' These DoEvents calls let the form repaint during the loop. That is why the
                 ' controls are disabled first.
                 Application.DoEvents()
             Catch
                 MsgBox("Error in File: " & ListBox1.Text)
+                errorfiles = errorfiles + 1
             End Try
 
             ' The value is set after the increment, so the bar is full when the label shows
@@ -470,6 +478,7 @@ errorhandler:
             Try
                 CurrentFile = Path.Combine(thepathsource, ListBox1.Text)
                 img = Image.FromFile(CurrentFile, True)
+                picContainer.Image.Dispose()
                 picContainer.Image = img
             Catch ex As Exception
                 MessageBox.Show(ex.Message, "File Open Error")

@@ -37,6 +37,18 @@ Public Class BatchTests
     End Sub
 
     <Fact>
+    Public Sub WhenTheOutputFolderCannotBeMadeTheFormStaysUsable()
+        Dim folder = PictureFolder("a.png")
+        File.WriteAllText(Path.Combine(folder, "myButterfly-watermarked-images"), "a file in the way")
+        Using form = Browsed(folder)
+            Dim said = Answer(AddressOf form.Button2.PerformClick, Answered(DialogResult.OK))
+            Assert.Contains(": Error creating Directoty: ", Assert.Single(said))
+            Assert.All({form.GroupBox2, form.GroupBox3, form.ListBox1, form.Button3, form.Button2},
+                       Sub(control) Assert.True(control.Enabled, control.Name))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub WithNoFolderStartWatermarkingDoesNothing()
         Using form As New Form1()
             form.Show()

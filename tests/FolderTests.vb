@@ -24,7 +24,10 @@ Public Class FolderTests
         SavePicture(Path.Combine(folder, "b.png"), 400)
         File.WriteAllText(Path.Combine(folder, "c.png"), "not a picture")
         Using form = Browsed(folder)
+            Dim first = form.picContainer.Image
             Assert.Empty(Answer(Sub() form.ListBox1.SelectedItem = "b.png"))
+            ' The picture that was shown before is released, not left for the collector.
+            Assert.Throws(Of ArgumentException)(Function() first.Width)
             Dim shown = form.picContainer.Image
             Assert.Equal(400, shown.Width)
             Assert.False(Stamp(shown).Box.IsEmpty)
