@@ -19,7 +19,7 @@ Public Class Form1
         InitializeComponent()
         ' This colour must be set before Button3's caption reads it below.
         myWatermarkColor = Color.Red
-        ' Index 2 is "50%". The change event fires now, but RESULTSREBABA exits because the
+        ' Index 2 is "50%". The change event fires now, but DrawWatermark exits because the
         ' form is not yet visible.
         cboOpacity.SelectedIndex = 2
         txtWaterMark.Text = Char.ConvertFromUtf32(169).ToString & " Company"
@@ -67,13 +67,13 @@ Public Class Form1
                 Exit Sub
             End Try
 
-            RESULTSREBABA()
+            DrawWatermark()
         End If
     End Sub
 
     Private Sub btnPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        RESULTSREBABA()
+        DrawWatermark()
 
     End Sub
 
@@ -83,7 +83,7 @@ Public Class Form1
     ''' error jumps to errorhandler, which adds one to errorfiles and returns Nothing. Success
     ''' returns 0, and no caller reads either value.
     ''' </summary>
-    Public Function RESULTSREBABA()
+    Public Function DrawWatermark()
         If Me.Visible = True Then
             If ListBox1.Items.Count < 1 Then
                 MsgBox("First browse to select your Picture folder.", MsgBoxStyle.Critical)
@@ -259,7 +259,7 @@ errorhandler:
 
     Private Sub optTop_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        RESULTSREBABA()
+        DrawWatermark()
 
     End Sub
 
@@ -268,7 +268,7 @@ errorhandler:
     ''' preview redraws twice.
     ''' </summary>
     Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
-        RESULTSREBABA()
+        DrawWatermark()
     End Sub
 
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
@@ -286,7 +286,7 @@ errorhandler:
             MessageBox.Show(ex.Message, "File Open Error")
             Exit Sub
         End Try
-        RESULTSREBABA()
+        DrawWatermark()
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
@@ -304,41 +304,41 @@ errorhandler:
             Button3.Text = myFont.Name.ToString() & ", " & myFont.Size.ToString() & ", " & myWatermarkColor.ToString()
             ' The chosen colour is mirrored to the textbox.
             txtWaterMark.ForeColor = FontDialog1.Color
-            RESULTSREBABA()
+            DrawWatermark()
         End If
 
     End Sub
 
     Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged
-        RESULTSREBABA()
+        DrawWatermark()
     End Sub
 
     Private Sub RadioButton3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton3.CheckedChanged
-        RESULTSREBABA()
+        DrawWatermark()
     End Sub
 
     Private Sub RadioButton4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton4.CheckedChanged
-        RESULTSREBABA()
+        DrawWatermark()
     End Sub
 
     Private Sub RadioButton5_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton5.CheckedChanged
-        RESULTSREBABA()
+        DrawWatermark()
     End Sub
 
     Private Sub RadioButton6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton6.CheckedChanged
-        RESULTSREBABA()
+        DrawWatermark()
     End Sub
 
     Private Sub RadioButton7_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton7.CheckedChanged
-        RESULTSREBABA()
+        DrawWatermark()
     End Sub
 
     Private Sub RadioButton8_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton8.CheckedChanged
-        RESULTSREBABA()
+        DrawWatermark()
     End Sub
 
     Private Sub RadioButton9_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton9.CheckedChanged
-        RESULTSREBABA()
+        DrawWatermark()
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
@@ -390,7 +390,7 @@ errorhandler:
                 ' A failure inside this call is counted in errorfiles and raises no exception
                 ' here, so the unmarked picture is not saved. Only load or save failures reach
                 ' the Catch.
-                Call RESULTSREBABA()
+                Call DrawWatermark()
                 ' The output keeps the source file name inside the output folder. A second run
                 ' overwrites earlier results.
                 If errorfiles = errorfilesBefore Then picContainer.Image.Save(Path.Combine(WatermarkDirectoty, ListBox1.Text))
@@ -430,7 +430,7 @@ errorhandler:
     End Sub
 
     Private Sub cboOpacity_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboOpacity.SelectedIndexChanged
-        RESULTSREBABA()
+        DrawWatermark()
     End Sub
 
     Private Sub MenuStrip1_ItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs)
@@ -484,7 +484,7 @@ errorhandler:
                 MessageBox.Show(ex.Message, "File Open Error")
                 Exit Sub
             End Try
-            RESULTSREBABA()
+            DrawWatermark()
         End If
     End Sub
 
@@ -496,7 +496,7 @@ errorhandler:
     ''' </summary>
     Private Sub txtWaterMark_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtWaterMark.KeyDown
         If e.KeyCode = Keys.Enter Then
-            RESULTSREBABA()
+            DrawWatermark()
         End If
     End Sub
 
