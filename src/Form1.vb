@@ -99,7 +99,7 @@ Public Class Form1
         End If
         On Error GoTo errorhandler
 
-        Dim iright As Integer
+        Dim itop As Integer
         Dim ileft As Integer
 
         Dim mystring As String
@@ -205,43 +205,43 @@ Public Class Form1
             ' The top row uses picContainer.Top, the control's offset on the form (40 in the
             ' designer), not an image coordinate. For example, with a text height of 20, y is
             ' (40 + 20) / 2 = 30.
-            iright = Convert.ToInt32((picContainer.Top + myStringSize.Height) / 2)
-            myGraphics.DrawString(mystring, myFont, myBrush, New Point(ileft, iright))
+            itop = Convert.ToInt32((picContainer.Top + myStringSize.Height) / 2)
+            myGraphics.DrawString(mystring, myFont, myBrush, New Point(ileft, itop))
         End If
         If (RadioButton2.Checked = True) Then 'Top Middle
-            iright = Convert.ToInt32((picContainer.Top + myStringSize.Height) / 2)
-            myGraphics.DrawString(mystring, myFont, myBrush, New Point(ileft, iright))
+            itop = Convert.ToInt32((picContainer.Top + myStringSize.Height) / 2)
+            myGraphics.DrawString(mystring, myFont, myBrush, New Point(ileft, itop))
         End If
         If (RadioButton3.Checked = True) Then 'Top Right
-            iright = Convert.ToInt32((picContainer.Top + myStringSize.Height) / 2)
-            myGraphics.DrawString(mystring, myFont, myBrush, New Point(ileft, iright))
+            itop = Convert.ToInt32((picContainer.Top + myStringSize.Height) / 2)
+            myGraphics.DrawString(mystring, myFont, myBrush, New Point(ileft, itop))
         End If
         If (RadioButton4.Checked = True) Then 'Middle Left
             ' The text is centred vertically. For example, a 600 px image with 20 px text gives
             ' y = 290.
-            iright = Convert.ToInt32((picContainer.Image.Height - myStringSize.Height) / 2)
-            myGraphics.DrawString(mystring, myFont, myBrush, New Point(ileft, iright))
+            itop = Convert.ToInt32((picContainer.Image.Height - myStringSize.Height) / 2)
+            myGraphics.DrawString(mystring, myFont, myBrush, New Point(ileft, itop))
         End If
         If (RadioButton5.Checked = True) Then 'Middle Middle
-            iright = Convert.ToInt32((picContainer.Image.Height - myStringSize.Height) / 2)
-            myGraphics.DrawString(mystring, myFont, myBrush, New Point(ileft, iright))
+            itop = Convert.ToInt32((picContainer.Image.Height - myStringSize.Height) / 2)
+            myGraphics.DrawString(mystring, myFont, myBrush, New Point(ileft, itop))
         End If
         If (RadioButton6.Checked = True) Then 'Middle Right
-            iright = Convert.ToInt32((picContainer.Image.Height - myStringSize.Height) / 2)
-            myGraphics.DrawString(mystring, myFont, myBrush, New Point(ileft, iright))
+            itop = Convert.ToInt32((picContainer.Image.Height - myStringSize.Height) / 2)
+            myGraphics.DrawString(mystring, myFont, myBrush, New Point(ileft, itop))
         End If
         If (RadioButton7.Checked = True) Then 'Bottom Left
             ' The text's bottom edge lies on the image's bottom edge.
-            iright = Convert.ToInt32((picContainer.Image.Height - myStringSize.Height))
-            myGraphics.DrawString(mystring, myFont, myBrush, New Point(ileft, iright))
+            itop = Convert.ToInt32((picContainer.Image.Height - myStringSize.Height))
+            myGraphics.DrawString(mystring, myFont, myBrush, New Point(ileft, itop))
         End If
         If (RadioButton8.Checked = True) Then 'Bottom Middle
-            iright = Convert.ToInt32((picContainer.Image.Height - myStringSize.Height))
-            myGraphics.DrawString(mystring, myFont, myBrush, New Point(ileft, iright))
+            itop = Convert.ToInt32((picContainer.Image.Height - myStringSize.Height))
+            myGraphics.DrawString(mystring, myFont, myBrush, New Point(ileft, itop))
         End If
         If (RadioButton9.Checked = True) Then 'Bottom right
-            iright = Convert.ToInt32((picContainer.Image.Height - myStringSize.Height))
-            myGraphics.DrawString(mystring, myFont, myBrush, New Point(ileft, iright))
+            itop = Convert.ToInt32((picContainer.Image.Height - myStringSize.Height))
+            myGraphics.DrawString(mystring, myFont, myBrush, New Point(ileft, itop))
         End If
         myBrush.Dispose()
         myGraphics.Dispose()
