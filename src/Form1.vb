@@ -352,17 +352,17 @@ errorhandler:
         ProgressBar1.Maximum = ListBox1.Items.Count
 
         Dim i As Double = 0
-        Dim WatermarkDirectoty As String
+        Dim WatermarkDirectory As String
         ' The output folder sits inside the source folder. GetFiles lists only the top folder,
         ' so reopening the source never picks up marked copies.
-        WatermarkDirectoty = Path.Combine(thepathsource, "myButterfly-watermarked-images")
+        WatermarkDirectory = Path.Combine(thepathsource, "myButterfly-watermarked-images")
 
         Try
             ' CreateDirectory succeeds when the folder already exists, so a repeat run reuses
             ' it.
-            System.IO.Directory.CreateDirectory(WatermarkDirectoty)
+            System.IO.Directory.CreateDirectory(WatermarkDirectory)
         Catch
-            MsgBox("Error creating Directoty: " & WatermarkDirectoty)
+            MsgBox("Error creating Directoty: " & WatermarkDirectory)
             Exit Sub
         End Try
 
@@ -393,7 +393,7 @@ errorhandler:
                 Call DrawWatermark()
                 ' The output keeps the source file name inside the output folder. A second run
                 ' overwrites earlier results.
-                If errorfiles = errorfilesBefore Then picContainer.Image.Save(Path.Combine(WatermarkDirectoty, ListBox1.Text))
+                If errorfiles = errorfilesBefore Then picContainer.Image.Save(Path.Combine(WatermarkDirectory, ListBox1.Text))
                 ' These DoEvents calls let the form repaint during the loop. That is why the
                 ' controls are disabled first.
                 Application.DoEvents()
@@ -410,9 +410,9 @@ errorhandler:
             Application.DoEvents()
         End While
         If (errorfiles > 0) Then
-            MsgBox("Skipped " & CStr(errorfiles) & " Error Files!. Rest all are Watermarked and kept in the directory: " & WatermarkDirectoty)
+            MsgBox("Skipped " & CStr(errorfiles) & " Error Files!. Rest all are Watermarked and kept in the directory: " & WatermarkDirectory)
         Else
-            MsgBox("DONE! All Images saved in Directory: " & WatermarkDirectoty)
+            MsgBox("DONE! All Images saved in Directory: " & WatermarkDirectory)
         End If
         errorfiles = 0
         GroupBox2.Enabled = True
