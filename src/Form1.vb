@@ -22,9 +22,9 @@ Public Class Form1
         ' Index 2 is "50%". The change event fires now, but DrawWatermark exits because the
         ' form is not yet visible.
         cboOpacity.SelectedIndex = 2
-        txtWaterMark.Text = Char.ConvertFromUtf32(169).ToString & " Company"
+        txtWaterMark.Text = Char.ConvertFromUtf32(169) & " Company"
         myFont = txtWaterMark.Font
-        Button3.Text = myFont.Name.ToString() & ", " & myFont.Size.ToString() & ", " & myWatermarkColor.ToString()
+        Button3.Text = myFont.Name & ", " & myFont.Size.ToString() & ", " & myWatermarkColor.ToString()
     End Sub
 
     Private Sub OpenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -154,7 +154,7 @@ Public Class Form1
         'Top Left
         If (RadioButton1.Checked = True) Then
             ' There is a 20 px margin from the left edge.
-            ileft = Convert.ToInt32(20)
+            ileft = 20
         End If
 
         'Top Middle
@@ -172,7 +172,7 @@ Public Class Form1
 
         'Middle Left
         If (RadioButton4.Checked = True) Then
-            ileft = Convert.ToInt32(20)
+            ileft = 20
         End If
 
         'Middle Middle
@@ -187,7 +187,7 @@ Public Class Form1
 
         'Bottom Left
         If (RadioButton7.Checked = True) Then
-            ileft = Convert.ToInt32(20)
+            ileft = 20
         End If
 
         'Bottom Middle
@@ -301,7 +301,7 @@ errorhandler:
         If (FontDialog1.ShowDialog() <> Windows.Forms.DialogResult.Cancel) Then
             myFont = FontDialog1.Font
             myWatermarkColor = FontDialog1.Color
-            Button3.Text = myFont.Name.ToString() & ", " & myFont.Size.ToString() & ", " & myWatermarkColor.ToString()
+            Button3.Text = myFont.Name & ", " & myFont.Size.ToString() & ", " & myWatermarkColor.ToString()
             ' The chosen colour is mirrored to the textbox.
             txtWaterMark.ForeColor = FontDialog1.Color
             DrawWatermark()
